@@ -217,7 +217,7 @@ Public Class Chart
 
     Private Sub DrawScale(g As Graphics, axis As Axis, min As Double, max As Double, plot As Rectangle, left As Boolean)
         Const Steps As Integer = 5
-        Dim flags As TextFormatFlags = If(left, TextFormatFlags.Right, TextFormatFlags.Left) Or TextFormatFlags.VerticalCenter
+        Dim flags As TextFormatFlags = If(left, TextFormatFlags.Right, TextFormatFlags.Left) Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine
         For i As Integer = 0 To Steps
             Dim y As Integer = plot.Bottom - plot.Height * i \ Steps
             If axis.MajorGrid.Enabled AndAlso i > 0 AndAlso i < Steps Then
