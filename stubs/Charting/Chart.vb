@@ -46,11 +46,6 @@ Public Class ChartNamedElementCollection(Of T As ChartNamedElement)
         chart.Invalidate()
     End Sub
 
-    Protected Overrides Sub RemoveItem(index As Integer)
-        MyBase.RemoveItem(index)
-        chart.Invalidate()
-    End Sub
-
     Protected Overrides Sub ClearItems()
         MyBase.ClearItems()
         chart.Invalidate()
