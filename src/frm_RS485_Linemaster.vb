@@ -8,6 +8,7 @@ Imports System.Globalization
 Public Class frm_RS485_Linemaster
     Private WithEvents Seriale As New SerialPort()
     Dim Contatore As Integer = 0
+    Dim letturaInCorso As Boolean = False
 
 #Region "Logging"
 
@@ -322,9 +323,9 @@ Public Class frm_RS485_Linemaster
     Private Sub aggiornaTrend()
         ' PLOT del grafico
 
-        Chart1.Series("CurvaBlu").Points.AddY(Val(txtBlueScaled.Text))
-        Chart1.Series("CurvaRossa").Points.AddY(Val(txtRedScaled.Text))
-        Chart1.Series("CurvaVerde").Points.AddY(Val(txtGreenScaled.Text))
+        Chart1.Series("CurvaBlu").Points.AddY(CDbl(txtBlueScaled.Text))
+        Chart1.Series("CurvaRossa").Points.AddY(CDbl(txtRedScaled.Text))
+        Chart1.Series("CurvaVerde").Points.AddY(CDbl(txtGreenScaled.Text))
 
         ' Each series keeps at most 200 points. At a 2000 ms interval that is a 400 s window, and
         ' at 10000 ms it is 2000 s.
@@ -338,7 +339,15 @@ Public Class frm_RS485_Linemaster
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        leggiMisure()
+        ' A tick that comes while leggiMisure still waits for its reply (its DoEvents runs ticks) is
+        ' skipped, so one request and its reply are never mixed with another.
+        If letturaInCorso Then Return
+        letturaInCorso = True
+        Try
+            leggiMisure()
+        Finally
+            letturaInCorso = False
+        End Try
     End Sub
 
 #End Region

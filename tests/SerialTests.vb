@@ -107,6 +107,18 @@ Public Class SerialTests
         Dim lines As String() = File.ReadAllLines(logFile)
         Assert.Equal(linesBefore + 1, lines.Length)
         Assert.EndsWith(";150;25;28.125", lines.Last())
+
+        ' With a decimal comma the trend keeps the fraction that the scaled field shows.
+        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Window.btnClearLog.PerformClick()
+            ReadOnce(Frame(12, 8, 16.5), "Checksum OK")
+            Assert.Equal("28,125", Window.txtGreenScaled.Text)
+            Assert.Equal(28.125, Window.Chart1.Series("CurvaVerde").Points(0))
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
