@@ -107,44 +107,40 @@ Public Class frm_RS485_Linemaster
                                         NumberStyles.AllowExponent
 
         ' Prova a convertire usando la cultura corrente
-        Dim valoreY1MAX As Double
-        Dim valoreY2MIN As Double
-        Dim valoreY1min As Double
-        Dim valoreY2MAX As Double
+        Dim valoreY1Max As Double
+        Dim valoreY2Min As Double
+        Dim valoreY1Min As Double
+        Dim valoreY2Max As Double
 
         ' Parsing follows the current culture. In a culture that uses comma decimals, "1.000"
         ' reads as 1000.
-        Dim isOk1min As Boolean = Double.TryParse(txtScaleY1Min.Text, stiliNumerici, currentCulture, valoreY1min)
-        If Not isOk1min Then
+        If Not Double.TryParse(txtScaleY1Min.Text, stiliNumerici, currentCulture, valoreY1Min) Then
             Return
         End If
 
-        Dim isOk2max As Boolean = Double.TryParse(txtScaleY1Max.Text, stiliNumerici, currentCulture, valoreY1MAX)
-        If Not isOk2max Then
+        If Not Double.TryParse(txtScaleY1Max.Text, stiliNumerici, currentCulture, valoreY1Max) Then
             Return
         End If
 
-        Dim isOk3min As Boolean = Double.TryParse(txtScaleY2Min.Text, stiliNumerici, currentCulture, valoreY2MIN)
-        If Not isOk3min Then
+        If Not Double.TryParse(txtScaleY2Min.Text, stiliNumerici, currentCulture, valoreY2Min) Then
             Return
         End If
 
-        Dim isOk4max As Boolean = Double.TryParse(txtScaleY2Max.Text, stiliNumerici, currentCulture, valoreY2MAX)
-        If Not isOk4max Then
+        If Not Double.TryParse(txtScaleY2Max.Text, stiliNumerici, currentCulture, valoreY2Max) Then
             Return
         End If
 
         ' Verifica ordine min < max
-        If valoreY1MAX <= valoreY1min Then Return
+        If valoreY1Max <= valoreY1Min Then Return
         ' All four values are parsed and ordered before any axis changes, so one bad field leaves
         ' every limit unchanged. The next Start Reading resets the limits from the scale fields.
-        If valoreY2MAX <= valoreY2MIN Then Return
+        If valoreY2Max <= valoreY2Min Then Return
         ' Applica al grafico
         With Chart1.ChartAreas("AreaPrincipale")
-            .AxisY.Minimum = valoreY1min
-            .AxisY.Maximum = valoreY1MAX
-            .AxisY2.Minimum = valoreY2MIN
-            .AxisY2.Maximum = valoreY2MAX
+            .AxisY.Minimum = valoreY1Min
+            .AxisY.Maximum = valoreY1Max
+            .AxisY2.Minimum = valoreY2Min
+            .AxisY2.Maximum = valoreY2Max
         End With
 
         ' Forza aggiornamento del grafico
