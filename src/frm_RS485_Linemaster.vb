@@ -261,7 +261,7 @@ Public Class frm_RS485_Linemaster
             ' (0xCD). With address 126 it is 330 And 255 = 74.
             Const FunctionCode As Integer = &H4E
             ' pacchetto nel finestra di testo
-            Dim pacchettoRS485 As Byte() = {16, SourceAddress, DestinationAddress, FunctionCode, (SourceAddress + DestinationAddress + FunctionCode) And &HFF, &H16}
+            Dim pacchettoRS485 As Byte() = {&H10, SourceAddress, DestinationAddress, FunctionCode, (SourceAddress + DestinationAddress + FunctionCode) And &HFF, &H16}
 
             ' svuotamento buffer
             Seriale.DiscardInBuffer()
@@ -496,7 +496,7 @@ exit_func:
         ' cannot prefix this reply and break the 21-byte check.
         Try
             ' Costruzione richiesta
-            Dim cmdRichiesta As Byte() = {162, 1, &H7E, &H15, &H1E, 0, 0, &HC, 0, 0, 0, 0, &HBE, &H16}
+            Dim cmdRichiesta As Byte() = {&HA2, 1, &H7E, &H15, &H1E, 0, 0, &HC, 0, 0, 0, 0, &HBE, &H16}
 
             'Svuota i buffer prima di inviare
             Seriale.DiscardInBuffer()
