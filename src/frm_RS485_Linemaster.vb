@@ -277,8 +277,7 @@ Public Class frm_RS485_Linemaster
             ' reply is complete.
             While sw.ElapsedMilliseconds < 1000
                 If Seriale.BytesToRead > 0 Then
-                    Dim b As Integer = Seriale.ReadByte()
-                    bufferRisposta.Add(CType(b, Byte))
+                    bufferRisposta.Add(Seriale.ReadByte())
                 Else
                     Threading.Thread.Sleep(10)
                     ' DoEvents runs pending UI messages inside this loop, so other handlers such
